@@ -308,7 +308,7 @@ Public Class Form1
                         zahl(z) = CBool(z)
                     Next z
                 End If
-                Dim l1 As Integer = lfd Mod 9 * waag + randX
+                Dim l1 As Integer = (lfd Mod 9) * waag + randX
                 Dim o1 As Integer = Math.Floor(lfd / 9) * senk
                 For z = 1 To 9
                     If zahl(z) Then
@@ -325,7 +325,7 @@ Public Class Form1
                     l1 = l1 + diffX
                     ' Wraps to the next row of the pattern after digits 3 and 6.
                     If z = 3 Or z = 6 Then
-                        l1 = lfd Mod 9 * waag + randX
+                        l1 = (lfd Mod 9) * waag + randX
                         o1 = o1 + diffY
                     End If
                 Next z
