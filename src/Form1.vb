@@ -712,6 +712,8 @@ Public Class Form1
         ' The form sees these keys even while a control has focus, because KeyPreview is set in
         ' the designer.
         If e.KeyCode = Keys.Escape Then Close()
+        ' Unter Mono löst F1 kein HelpRequested aus; e.Handled verhindert unter Windows ein zweites.
+        If e.KeyCode = Keys.F1 Then e.Handled = True : OnHelpRequested(New HelpEventArgs(MousePosition))
         'Die folgenden Dingen sollten nur ablaufen, wenn die in e.Key* gemeinten
         'Aktivitäten tatsächlich noch zugelassen sind
         If e.KeyCode = Keys.F2 AndAlso btnAnfang.Enabled = True Then btnAnfang_Click(Nothing, Nothing)
@@ -2421,7 +2423,6 @@ ml_end:
         If result <> DialogResult.OK Then Exit Sub
 
         'Vorbereitung zum Drucken
-        PrintPreviewDialog1.CancelButton = CType(PrintPreviewDialog1.Controls(1).Controls(2), IButtonControl)
         PrintPreviewDialog1.Text = "Druckvorschau der Sudoku-Aufgabe"
         PrintPreviewDialog1.AutoScroll = True
         ' Display the PrintPreviewDiaolg
