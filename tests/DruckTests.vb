@@ -20,14 +20,18 @@ Public Class DruckTests
     End Class
 
     ''' <summary>
-    ''' Wählt in Form4 die Anzeige oder die Datei und bricht den Druckerdialog danach ab; so hat
-    ''' btnDruck_Click PrintDocument1 eingerichtet, das dann auf Bilder druckt.
+    ''' Wählt in Form4 die Anzeige oder die Datei, bestätigt den Druckerdialog (Mono druckt dann auf den
+    ''' Standarddrucker) und schließt die Vorschau; danach druckt PrintDocument1, wie btnDruck_Click es
+    ''' eingerichtet hat, auf Bilder.
     ''' </summary>
     Private Function Drucken(ByVal frm As Form1, ByVal datei As Boolean) As List(Of Bitmap)
         Beantworten(Of Form4)(Sub(frm4)
                                   frm4.radAnzeige.Checked = Not datei
                                   frm4.radDatei.Checked = datei
-                                  Beantworten(Of Form)(Sub(dialog) dialog.Close(), frm4)
+                                  Beantworten(Of Form)(Sub(dialog)
+                                                           Beantworten(Of PrintPreviewDialog)(Sub(vorschau) vorschau.Close())
+                                                           dialog.AcceptButton.PerformClick()
+                                                       End Sub, frm4)
                                   frm4.btnOK.PerformClick()
                               End Sub)
         frm.btnDruck.PerformClick()
