@@ -5,7 +5,8 @@ cd "$(dirname "$0")"
 dotnet build Sudoku.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 aus=bin/Debug/net48
 gcc -shared -fPIC -o $aus/libwinmm.so ../stubs/winmm.c
-runner=$(ls -d ${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
+pakete=$(dotnet nuget locals global-packages -l | sed "s/^global-packages: //")
+runner=${pakete%/}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 cd $aus
 export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 xvfb-run -a mono "$runner" Sudoku.Tests.dll -parallel none "$@"
