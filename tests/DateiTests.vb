@@ -54,22 +54,17 @@ Public Class DateiTests
         Dim datei As String = TempDatei(AufgTrivial)
         ' Der Hinweis (MsgBox) und der Speicherdialog sind unter Mono eigene Fenster: der Dateiname
         ' kommt in das Eingabefeld, dann wird bestätigt.
-        Dim uhr As New Timer With {.Interval = 100}
-        AddHandler uhr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If Not TypeOf f Is Form1 AndAlso f.Visible Then
-                                         For Each k As Control In f.Controls
-                                             If k.GetType() Is GetType(ComboBox) AndAlso _
-                                                 CType(k, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then k.Text = datei
-                                         Next
-                                         If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
-                                         Exit For
-                                     End If
-                                 Next
-                             End Sub
-        uhr.Start()
+        Beantworten(Of Form)(Sub(meldung)
+                                 Beantworten(Of Form)(Sub(dialog)
+                                                          For Each k As Control In dialog.Controls
+                                                              If k.GetType() Is GetType(ComboBox) AndAlso _
+                                                                  CType(k, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then k.Text = datei
+                                                          Next
+                                                          dialog.AcceptButton.PerformClick()
+                                                      End Sub, meldung)
+                                 meldung.Close()
+                             End Sub)
         frm.btnSpeichern.PerformClick()
-        uhr.Stop()
         frm.DateiLesen(datei)
         Assert.Equal(New String() {AufgTrivial, AufgLeicht}, Feld(frm, "aufgaben"))
     End Sub
