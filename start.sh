@@ -4,7 +4,7 @@
 set -e
 cd "$(dirname "$0")"
 datei=()
-[ $# -gt 0 ] && datei=("$(realpath "$1")")
+[ $# -gt 0 ] && datei=("$(realpath -m "$1")")
 dotnet build src/Sudoku.vbproj -c Release -o build -nologo -v q
 gcc -shared -fPIC -o build/libwinmm.so stubs/winmm.c
 cd build

@@ -128,7 +128,7 @@ Partial Class Form1
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.Filter = "SuDoku-Datei|Sdu*.dat"
+        Me.OpenFileDialog1.Filter = "SuDoku-Datei|*.sdu"
         Me.OpenFileDialog1.Title = "Laden einer Sudoku-Datei"
         '
         'btnLoesen

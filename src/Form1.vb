@@ -199,7 +199,7 @@ Public Class Form1
     ''' <summary>
     ''' Every repaint clears and redraws the whole board.
     ''' </summary>
-    Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint, Panel1.Paint
         graph.Clear(SystemColors.Control)
         RahmenDarstellen()
         Festzahlen()
@@ -397,9 +397,12 @@ Public Class Form1
         If fix(index) = True Then Exit Sub
         If loes(index) > 0 And button = MouseButtons.Right Then Exit Sub
 
-        ' A click that is not a right click clears a non-fixed filled cell and stops there.
+        ' A click that is not a right click clears a non-fixed filled cell and stops there. With
+        ' assistance on, found values and exclusions are dropped and the techniques run again, so
+        ' nothing that followed from the cleared value stays.
         If loes(index) > 0 Then
             loes(index) = 0
+            If chk00Einschr.Checked Then bekWerteZurueck() : loesTechnAnwenden()
             schalterAktivieren()
             Invalidate()
             Exit Sub
@@ -816,6 +819,7 @@ Public Class Form1
             MsgBox("Die Datei enthält keine gültigen Sudoku-Aufgabenstellungen")
         Else
             aufgNr = 1
+            If aufgaben.Length = 1 Then Anzeigen()
             Inkrementieren()
         End If
     End Sub
@@ -2036,7 +2040,7 @@ ml_end:
                 ' nothing is excluded.
                 If gesAnz = 2 Then 'Wert Ausschluss notw.
                     Dim auszuschlpruef As Integer
-                    For idxvar = idx + 1 To 8  'jeweils außer am ausschl. Indexwert selbst
+                    For idxvar = 0 To 8  'jeweils außer am ausschl. Indexwert selbst
                         If art = "z" Then varIdx = index * 9 + idxvar
                         If art = "s" Then varIdx = index + 9 * idxvar
                         If art = "b" Then varIdx = alleInd(idxvar)

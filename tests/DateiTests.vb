@@ -48,22 +48,22 @@ Public Class DateiTests
     End Sub
 
     <Fact>
+    Public Sub Laden_zeigt_eine_Datei_mit_einer_einzigen_Aufgabe()
+        Dim frm As Form1 = NeuesForm1()
+        Dim datei As String = TempDatei(AufgSchwer)
+        ' Im Programmordner der Tests liegt keine .sdu-Datei: erst der Hinweis, dann der Dialog.
+        HinweisUndDateidialogBeantworten(datei)
+        frm.btnLaden.PerformClick()
+        Assert.EndsWith(" - 1 (schwer)", frm.Text)
+        Assert.Equal(Ziffern(AufgSchwer), Brett(frm))
+    End Sub
+
+    <Fact>
     Public Sub Speichern_haengt_die_fixierte_Aufgabe_an_die_Datei()
         Dim frm As Form1 = NeuesForm1()
         frm.festesBeispiel()
         Dim datei As String = TempDatei(AufgTrivial)
-        ' Der Hinweis (MsgBox) und der Speicherdialog sind unter Mono eigene Fenster: der Dateiname
-        ' kommt in das Eingabefeld, dann wird bestätigt.
-        Beantworten(Of Form)(Sub(meldung)
-                                 Beantworten(Of Form)(Sub(dialog)
-                                                          For Each k As Control In dialog.Controls
-                                                              If k.GetType() Is GetType(ComboBox) AndAlso _
-                                                                  CType(k, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then k.Text = datei
-                                                          Next
-                                                          dialog.AcceptButton.PerformClick()
-                                                      End Sub, meldung)
-                                 meldung.Close()
-                             End Sub)
+        HinweisUndDateidialogBeantworten(datei)
         frm.btnSpeichern.PerformClick()
         frm.DateiLesen(datei)
         Assert.Equal(New String() {AufgTrivial, AufgLeicht}, Feld(frm, "aufgaben"))

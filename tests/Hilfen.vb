@@ -86,6 +86,23 @@ Friend Module Hilfen
         uhr.Start()
     End Sub
 
+    ''' <summary>
+    ''' Der Hinweis (MsgBox) und der Datei-Dialog danach sind unter Mono eigene Fenster: der Hinweis
+    ''' wird geschlossen, der Dateiname kommt in das Eingabefeld des Dialogs, dann wird bestätigt.
+    ''' </summary>
+    Friend Sub HinweisUndDateidialogBeantworten(ByVal datei As String)
+        Beantworten(Of Form)(Sub(meldung)
+                                 Beantworten(Of Form)(Sub(dialog)
+                                                          For Each k As Control In dialog.Controls
+                                                              If k.GetType() Is GetType(ComboBox) AndAlso _
+                                                                  CType(k, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then k.Text = datei
+                                                          Next
+                                                          dialog.AcceptButton.PerformClick()
+                                                      End Sub, meldung)
+                                 meldung.Close()
+                             End Sub)
+    End Sub
+
     Friend Function TempDatei(ByVal ParamArray zeilen() As String) As String
         Dim name As String = IO.Path.GetTempFileName()
         IO.File.WriteAllLines(name, zeilen)

@@ -12,6 +12,21 @@ Public Class SpielfeldTests
     End Sub
 
     <Fact>
+    Public Sub Loeschen_einer_falschen_Ziffer_laesst_keine_gefundenen_Werte_daraus_stehen()
+        Dim frm As Form1 = NeuesForm1()
+        frm.festesBeispiel()
+        ' Die Nachbarn erlauben die 1 in Feld 2, die Lösung nicht.
+        Klick(frm, 2, 1)
+        frm.chk01NakSing.Checked = True
+        Klick(frm, 2, 1)
+        Assert.Equal(Ziffern(AufgLeicht), Brett(frm))
+        Dim bek() As Integer = Feld(frm, "bek")
+        For i As Integer = 0 To 80
+            If bek(i) > 0 Then Assert.Equal(Val(LoesLeicht(i)), bek(i))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Ziffer_eines_Nachbarn_wird_abgewiesen()
         Dim frm As Form1 = NeuesForm1()
         frm.festesBeispiel()

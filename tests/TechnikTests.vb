@@ -38,4 +38,17 @@ Public Class TechnikTests
             chk.Checked = False
         Next
     End Sub
+
+    <Fact>
+    Public Sub NakedPairs_schliesst_auch_in_Feldern_vor_dem_Paar_aus()
+        Dim frm As Form1 = NeuesForm1()
+        frm.festesBeispiel()
+        frm.chk05NakPairs.Checked = True
+        Dim aus() As Integer = Feld(frm, "aus")
+        ' Das Paar 1/8 des zweiten Blocks steht in den Feldern 22 und 23; Feld 3 davor verliert beide.
+        Assert.Equal(1 Or 128, aus(3))
+        For i As Integer = 0 To 80
+            Assert.Equal(0, aus(i) And (1 << (Val(LoesLeicht(i)) - 1)))
+        Next
+    End Sub
 End Class
