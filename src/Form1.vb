@@ -260,6 +260,8 @@ Public Class Form1
         graph.DrawLine(stift, l1, o8, l10, o8)
         graph.DrawLine(stift, l1, o9, l10, o9)
         graph.DrawLine(stift, l1, o10, l10, o10)
+        stift.Dispose()
+        pinsel.Dispose()
     End Sub
 
     Public Sub Festzahlen()
@@ -277,8 +279,10 @@ Public Class Form1
                 Dim o1 As Integer = CInt(Math.Floor(lfd / 9))
                 o1 = o1 * senk + randOb
                 graph.DrawString(loes(lfd).ToString, font, pinsel, l1, o1)
+                pinsel.Dispose()
             End If
         Next lfd
+        font.Dispose()
     End Sub
 
     ''' <summary>
@@ -331,6 +335,9 @@ Public Class Form1
                 Next z
             End If
         Next lfd
+        pinsel.Dispose()
+        fontNormal.Dispose()
+        fontBold.Dispose()
     End Sub
 
     ''' <summary>
@@ -721,8 +728,8 @@ Public Class Form1
         'Aktivitäten tatsächlich noch zugelassen sind
         If e.KeyCode = Keys.F2 AndAlso btnAnfang.Enabled = True Then btnAnfang_Click(Nothing, Nothing)
         If e.KeyCode = Keys.F4 AndAlso btnNeu.Enabled = True Then btnNeu_Click(Nothing, Nothing)
-        If e.KeyCode = Keys.F5 Then btnLaden_Click(Nothing, Nothing)
-        If e.KeyCode = Keys.F6 Then Inkrementieren()
+        If e.KeyCode = Keys.F5 AndAlso btnLaden.Enabled = True Then btnLaden_Click(Nothing, Nothing)
+        If e.KeyCode = Keys.F6 AndAlso btnLaden.Enabled = True Then Inkrementieren()
         If e.KeyCode = Keys.F8 AndAlso btnLoesen.Enabled = True Then btnLoesen_Click(Nothing, Nothing)
     End Sub
 
@@ -2413,13 +2420,14 @@ ml_end:
         End If
 
         radDateiText = "1"
-        ' In file mode the count in the dialog decides how many puzzles are printed; it must be a
-        ' whole number for Int32.Parse.
+        ' In file mode the count in the dialog decides how many puzzles are printed. A count that
+        ' is not a whole number prints all loaded puzzles, and no more than those are printed.
         If frm4.radDatei.Checked Then radDateiText = frm4.tbAnzAufg.Text
         'gemäß tsrcFrm3.radAnzeige.Checked bzw.Checked;ist druckAnz=1/Anzahl Aufgaben
         'In allem weiteren spielt der Wert von druckAnz keine Rolle, sondern es
         'kommt nur darauf an, ob druckAnz>1 ist, dann erfolgt ein Seitenwechsel
-        druckAnz = System.Int32.Parse(radDateiText)
+        If Not System.Int32.TryParse(radDateiText, druckAnz) Then druckAnz = aufgaben.Length
+        If frm4.radDatei.Checked And druckAnz > aufgaben.Length Then druckAnz = aufgaben.Length
         'Die Systemfunktion vereinbart das Standard-Dialog-Feld
 
         PrintDialog1.ShowHelp = False
@@ -2806,6 +2814,8 @@ ml_end:
         If gesperrt = True Then control = False
         If gesperrt = False Then control = True
         chk00Einschr.Enabled = control
+        ' Released, the techniques are enabled only while assistance is on.
+        If gesperrt = False Then control = chk00Einschr.Checked
         chk01NakSing.Enabled = control
         chk02HiSing.Enabled = control
         chk03BlZlSp.Enabled = control
@@ -2897,6 +2907,11 @@ ml_end:
                 Next
                 ' Cell 40 is its own partner, and then only one value is placed.
                 randIdx2 = 80 - randIdx1
+                ' A newly drawn pair starts with empty lists of tried values.
+                For lz = 1 To 9
+                    erfolglosx(lz) = False
+                    erfolglosy(lz) = False
+                Next
 
                 'Bestimmung des für randIdx1/2 zu nehmenden zufälligen Wertes
                 'Das Feld wird erst mit einem Wert festgestellt werden, wenn

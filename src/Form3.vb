@@ -45,7 +45,7 @@ Partial Public Class Form3
         PictureBox11.Image = Image
         Image = CType(Manager.GetObject("Bild12"), System.Drawing.Image)
         PictureBox12.Image = Image
-        Image = CType(Manager.GetObject("Bild12"), System.Drawing.Image)
+        Image = CType(Manager.GetObject("Bild13"), System.Drawing.Image)
         PictureBox13.Image = Image
         Image = CType(Manager.GetObject("Bild14"), System.Drawing.Image)
         PictureBox14.Image = Image

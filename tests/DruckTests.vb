@@ -113,4 +113,28 @@ Public Class DruckTests
             GitterPruefen(seiten(2), 575, Space(81))
         Next
     End Sub
+
+    ''' <summary>
+    ''' Die Anzahl kommt in Form4, der Druckerdialog wird geschlossen; gedruckt wird auf Bilder.
+    ''' </summary>
+    <Fact>
+    Public Sub Druck_der_Datei_mit_zu_grosser_oder_ungueltiger_Anzahl_druckt_alle_Aufgaben()
+        Dim frm As Form1 = NeuesForm1()
+        frm.DateiLesen(TempDatei(AufgTrivial, AufgLeicht, AufgSchwer))
+        FeldSetzen(frm, "aufgNr", 1)
+        frm.Anzeigen()
+        For Each anzahl As String In {"x", "9"}
+            Beantworten(Of Form4)(Sub(frm4)
+                                      frm4.radDatei.Checked = True
+                                      frm4.tbAnzAufg.Text = anzahl
+                                      Beantworten(Of Form)(Sub(dialog) dialog.Close(), frm4)
+                                      frm4.btnOK.PerformClick()
+                                  End Sub)
+            frm.btnDruck.PerformClick()
+            Dim seiten As List(Of Bitmap) = NochmalDrucken(frm)
+            Assert.Equal(2, seiten.Count)
+            GitterPruefen(seiten(0), 620, AufgLeicht)
+            GitterPruefen(seiten(1), 125, AufgSchwer)
+        Next
+    End Sub
 End Class

@@ -51,6 +51,17 @@ Public Class SpielfeldTests
     End Sub
 
     <Fact>
+    Public Sub Neuzeichnen_des_Panels_zeichnet_das_Spielfeld()
+        Dim frm As Form1 = NeuesForm1()
+        Dim bild As New Bitmap(50, 50)
+        Dim g As Graphics = Graphics.FromImage(bild)
+        g.Clear(Color.White)
+        FeldSetzen(frm, "graph", g)
+        Aufruf(frm.Panel1, GetType(Control), "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 50, 50)))
+        Assert.Equal(Color.Beige.ToArgb(), bild.GetPixel(5, 5).ToArgb())
+    End Sub
+
+    <Fact>
     Public Sub Kandidaten_stehen_in_ihrer_eigenen_Zelle()
         Dim frm As Form1 = NeuesForm1()
         frm.festesBeispiel()
