@@ -1245,8 +1245,8 @@ Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Depth-first search over guesses. Level ebene of feststehstack holds the candidate masks, and
-    ''' level ebene of verfstack holds the placed values. felder, anz and lfd hold the guessed cell,
+    ''' Depth-first search over guesses. Level ebene of verfstack holds the candidate masks, and
+    ''' level ebene of feststehstack holds the placed values. felder, anz and lfd hold the guessed cell,
     ''' its candidate count and the candidate now being tried. The search stops at the second
     ''' solution, so it can tell a unique puzzle from an ambiguous one. An ablaufzeit above 0 is a
     ''' limit in seconds; 0 means no limit, with an abort offered after six seconds.
@@ -1263,16 +1263,16 @@ Public Class Form1
         Dim wert As Integer
         ' Each level below 0 adds one guessed cell, so the depth is bounded by the number of empty
         ' cells.
-        Dim feststehstack(80)() As Integer
         Dim verfstack(80)() As Integer
+        Dim feststehstack(80)() As Integer
 
         Dim ebene As Integer
         Dim felder() As Integer
         Dim anz() As Integer
         Dim lfd() As Integer
         For idx = 0 To 80
-            feststehstack(idx) = New Integer(80) {}
             verfstack(idx) = New Integer(80) {}
+            feststehstack(idx) = New Integer(80) {}
         Next
 
         ebene = 0
@@ -1281,8 +1281,8 @@ Public Class Form1
         ReDim lfd(ebene)
 
         For idx = 0 To 80
-            feststehstack(ebene)(idx) = verfueg(idx)
-            verfstack(ebene)(idx) = geloest(idx)
+            verfstack(ebene)(idx) = verfueg(idx)
+            feststehstack(ebene)(idx) = geloest(idx)
         Next
 
         'Schleife mit Zufallsfestlegung im Verlauf, falls herauszufinden, ob
@@ -1317,7 +1317,7 @@ Public Class Form1
                     'Lösung führen und man auf das Risiko auch noch vorbereitet ist.
                     statustext = "Lösungsversuch dauert länger: "
                     For idx = 0 To 80
-                        statustext = statustext & verfstack(ebene)(idx)
+                        statustext = statustext & feststehstack(ebene)(idx)
                     Next
                     StatusBar1.Text = statustext
                     ' DoEvents lets that click run btnLoesen_Click, which only sets loesLaeuft to
@@ -1331,7 +1331,7 @@ Public Class Form1
 
             ' DetermLoes works in place on the top level, so that level now holds every value that
             ' follows from its guesses.
-            erg = DetermLoes(feststehstack(ebene), verfstack(ebene), True)
+            erg = DetermLoes(verfstack(ebene), feststehstack(ebene), True)
             If erg = Ergebnis.fertig Then
                 ' merkfeld is filled only by the first solution, so a second fertig means the
                 ' puzzle has more than one solution.
@@ -1347,7 +1347,7 @@ Public Class Form1
                     For idx = 0 To felder.Length - 1
                         merkfeld(idx) = felder(idx)
                         idx1 = felder(idx)
-                        merkwert(idx) = verfstack(ebene)(idx1)
+                        merkwert(idx) = feststehstack(ebene)(idx1)
                     Next idx
                 End If
             End If
@@ -1364,17 +1364,17 @@ Public Class Form1
                 ' The level is rebuilt from its parent before the next candidate goes in, so
                 ' values derived from the previous candidate are dropped.
                 For idx = 0 To 80
-                    feststehstack(ebene)(idx) = feststehstack(ebene - 1)(idx)
                     verfstack(ebene)(idx) = verfstack(ebene - 1)(idx)
+                    feststehstack(ebene)(idx) = feststehstack(ebene - 1)(idx)
                 Next
                 lfd(ebene) = lfd(ebene) + 1
                 idx = felder(ebene)
                 idx1 = lfd(ebene)
                 ' After the copy this is the parent's mask for the guessed cell, and LfdBit picks
                 ' its lfd-th set bit. Example: mask 274 (digits 2, 5, 9) with lfd 2 gives 5.
-                wert = feststehstack(ebene)(idx)
-                feststehstack(ebene)(idx) = 0
-                verfstack(ebene)(idx) = LfdBit(wert, idx1)
+                wert = verfstack(ebene)(idx)
+                verfstack(ebene)(idx) = 0
+                feststehstack(ebene)(idx) = LfdBit(wert, idx1)
             End If
             If erg = Ergebnis.sonst Then
                 'eine weitere Ebene wird für mehrfache Lösungswege geschaffen
@@ -1385,20 +1385,20 @@ Public Class Form1
                 ReDim Preserve lfd(ebene)
 
                 For idx = 0 To 80
-                    feststehstack(ebene)(idx) = feststehstack(ebene - 1)(idx)
                     verfstack(ebene)(idx) = verfstack(ebene - 1)(idx)
+                    feststehstack(ebene)(idx) = feststehstack(ebene - 1)(idx)
                 Next
                 For idx = 0 To 80
                     'Ermittlung erstes nichtfestes Element, bei dem mehrere Möglichkeiten bestehen
-                    If verfstack(ebene)(idx) = 0 Then Exit For
+                    If feststehstack(ebene)(idx) = 0 Then Exit For
                 Next
                 'Vorsichtshalber idx hier noch nicht auf 1 setzen !
-                wert = feststehstack(ebene)(idx)
+                wert = verfstack(ebene)(idx)
                 felder(ebene) = idx
                 anz(ebene) = AnzahlBits(wert)
                 lfd(ebene) = 1
-                feststehstack(ebene)(idx) = 0
-                verfstack(ebene)(idx) = LfdBit(wert, 1)
+                verfstack(ebene)(idx) = 0
+                feststehstack(ebene)(idx) = LfdBit(wert, 1)
             End If
         Loop
         ' Unique solution: the recorded guesses are replayed on level 0, DetermLoes fills in the
@@ -1409,13 +1409,13 @@ Public Class Form1
             For idx = 1 To merkfeld.Length - 1
                 idx1 = merkfeld(idx)
                 wert = merkwert(idx)
-                feststehstack(0)(idx1) = 0
-                verfstack(0)(idx1) = wert
+                verfstack(0)(idx1) = 0
+                feststehstack(0)(idx1) = wert
             Next idx
-            DetermLoes(feststehstack(0), verfstack(0), True)
+            DetermLoes(verfstack(0), feststehstack(0), True)
             For idx = 0 To 80
-                verfueg(idx) = feststehstack(0)(idx)
-                geloest(idx) = verfstack(0)(idx)
+                verfueg(idx) = verfstack(0)(idx)
+                geloest(idx) = feststehstack(0)(idx)
             Next
             erg = Ergebnis.fertig
         End If
