@@ -1593,29 +1593,29 @@ ml_e:
         'Fortgesetzte Eliminierung der offenen Ziffern im Block, wenn vollst. Verfahren ausgew.
         Dim lage() As Integer = New Integer(6) {}
         lage = blZeilSpaltErmitt(index)
-        Dim zeileAktuell As Integer = lage(0)
-        Dim spalteAktuell As Integer = lage(1)
-        Dim letzteZeile As Integer = lage(2)
-        Dim spalteVonWaag As Integer = lage(3)
-        Dim zeileVonSenk As Integer = lage(4)
-        Dim letzteSpalte As Integer = lage(5)
+        Dim aktuelleZeile As Integer = lage(0)
+        Dim ersteZeile As Integer = lage(1)
+        Dim zweiteZeile As Integer = lage(2)
+        Dim aktuelleSpalte As Integer = lage(3)
+        Dim ersteSpalte As Integer = lage(4)
+        Dim zweiteSpalte As Integer = lage(5)
 
         'Prüfung in Zeile
         Dim idx, varIdx As Integer
         If waagr Then
             'Wenn festes Feld (unwahrscheinlich), tue es nichts
-            varIdx = 9 * zeileAktuell + zeileVonSenk
+            varIdx = 9 * aktuelleZeile + ersteSpalte
             If verfueg(varIdx) <> 0 Then Exit Function
-            varIdx = 9 * zeileAktuell + letzteSpalte
+            varIdx = 9 * aktuelleZeile + zweiteSpalte
             If verfueg(varIdx) <> 0 Then Exit Function
 
             For idx = 1 To 9
                 Dim istImBlockAktuellerZeile As Boolean = False
                 Dim istImBlockLetzterZeile As Boolean = False
-                For varIdx = spalteAktuell * 9 To spalteAktuell * 9 + 8
+                For varIdx = ersteZeile * 9 To ersteZeile * 9 + 8
                     If geloest(varIdx) = idx Then istImBlockAktuellerZeile = True
                 Next
-                For varIdx = letzteZeile * 9 To letzteZeile * 9 + 8
+                For varIdx = zweiteZeile * 9 To zweiteZeile * 9 + 8
                     If geloest(varIdx) = idx Then istImBlockLetzterZeile = True
                 Next
                 For varNr = 0 To 8
@@ -1634,20 +1634,20 @@ ml_e:
         End If
         'Prüfung in Spalte
         If Not waagr Then
-            varIdx = 9 * spalteAktuell + spalteVonWaag
+            varIdx = 9 * ersteZeile + aktuelleSpalte
             If verfueg(varIdx) <> 0 Then Exit Function
-            varIdx = 9 * letzteZeile + spalteVonWaag
+            varIdx = 9 * zweiteZeile + aktuelleSpalte
             If verfueg(varIdx) <> 0 Then Exit Function
 
             For idx = 1 To 9
                 Dim istImBlockAktuellerSpalte As Boolean = False
                 Dim istImBlockLetzterSpalte As Boolean = False
-                For varIdx = zeileVonSenk Mod 9 To (zeileVonSenk Mod 9) + 72 Step 9
+                For varIdx = ersteSpalte Mod 9 To (ersteSpalte Mod 9) + 72 Step 9
                     'Es wird geprüft, ob das aktuelle Element (probeweise)
                     'im betreffenden Block vergeben werden kann, also nicht schon festsitzt
                     If geloest(varIdx) = idx Then istImBlockAktuellerSpalte = True
                 Next
-                For varIdx = letzteSpalte Mod 9 To (letzteSpalte Mod 9) + 72 Step 9
+                For varIdx = zweiteSpalte Mod 9 To (zweiteSpalte Mod 9) + 72 Step 9
                     If geloest(varIdx) = idx Then istImBlockLetzterSpalte = True
                 Next
                 For varNr = 0 To 8
@@ -1677,10 +1677,10 @@ ml_end:
         Dim lageBl() As Integer = New Integer(5) {}
         lageBl = blZeilSpaltErmitt(index)
         Dim aktuelleZeile As Integer = lageBl(0)
-        Dim aktuelleSpalte As Integer = lageBl(1)
+        Dim ersteZeile As Integer = lageBl(1)
         Dim zweiteZeile As Integer = lageBl(2)
-        Dim spalteVonWaag As Integer = lageBl(3)
-        Dim zeileVonSenk As Integer = lageBl(4)
+        Dim aktuelleSpalte As Integer = lageBl(3)
+        Dim ersteSpalte As Integer = lageBl(4)
         Dim zweiteSpalte As Integer = lageBl(5)
         Dim ansVglWerte(3) As Integer
         Dim idx As Integer
@@ -1688,11 +1688,11 @@ ml_end:
         Dim varWert As Integer
         Dim resultat As Integer = 0
         'Es wird nur weiter geprüft, wenn alle 4 Werte der Ecken fest sind.
-        varIdx = 9 * aktuelleSpalte + zeileVonSenk
+        varIdx = 9 * ersteZeile + ersteSpalte
         ansVglWerte(0) = geloest(varIdx)
-        varIdx = 9 * aktuelleSpalte + zweiteSpalte
+        varIdx = 9 * ersteZeile + zweiteSpalte
         ansVglWerte(1) = geloest(varIdx)
-        varIdx = 9 * zweiteZeile + zeileVonSenk
+        varIdx = 9 * zweiteZeile + ersteSpalte
         ansVglWerte(2) = geloest(varIdx)
         varIdx = 9 * zweiteZeile + zweiteSpalte
         ansVglWerte(3) = geloest(varIdx)
@@ -1719,14 +1719,14 @@ ml_end:
                 'liegen, also auch dieselbe Spalte oder Zeile haben.
                 If waagr Then
                     For varIdx = aktuelleZeile * 9 To aktuelleZeile * 9 + 8
-                        'variIdx als nächster Index, startend beim ersten Feld der Zeile
+                        'varIdx als nächster Index, startend beim ersten Feld der Zeile
                         'z.B. (aktZeile=2) 18,19,20,21,22,23,24,25,26
                         If Not FeldImBlock(varIdx, index) AndAlso _
                            geloest(varIdx) = idx Then istImBlockAusserBereich1 = True
                         'Ermitt. waagerechte Positionen im Block in anderer Zeile
                     Next
-                    For varIdx = spalteVonWaag To spalteVonWaag + 72 Step 9
-                        'z.B. (vonWaagerecht=1) 1,10,19,28,37,46,55,64,73
+                    For varIdx = aktuelleSpalte To aktuelleSpalte + 72 Step 9
+                        'z.B. (aktuelleSpalte=1) 1,10,19,28,37,46,55,64,73
                         If Not FeldImBlock(varIdx, index) Then
                             varWert = verfueg(varIdx)
                             If bitGesetzt(varWert, idx) Then istInZweiterRichtung = True
@@ -1737,9 +1737,9 @@ ml_end:
                     Next
                 End If
                 If Not waagr Then
-                    For varIdx = spalteVonWaag To spalteVonWaag + 72 Step 9
+                    For varIdx = aktuelleSpalte To aktuelleSpalte + 72 Step 9
                         'Ermitt. senkrechte Positionen im Block in anderer Zeile
-                        'z.B. (vonWaagerecht=2) 2,11,20,29,38,47,56,65,74
+                        'z.B. (aktuelleSpalte=2) 2,11,20,29,38,47,56,65,74
                         If Not FeldImBlock(varIdx, index) AndAlso _
                            geloest(varIdx) = idx Then istImBlockAusserBereich1 = True
                     Next
@@ -1793,10 +1793,10 @@ ml_end:
         Dim idx As Integer
         lageBl = blZeilSpaltErmitt(index)
         Dim aktuelleZeile As Integer = lageBl(0)
-        Dim aktuelleSpalte As Integer = lageBl(1)
+        Dim ersteZeile As Integer = lageBl(1)
         Dim zweiteZeile As Integer = lageBl(2)
-        Dim spalteVonWaag As Integer = lageBl(3)
-        Dim zeileVonSenk As Integer = lageBl(4)
+        Dim aktuelleSpalte As Integer = lageBl(3)
+        Dim ersteSpalte As Integer = lageBl(4)
         Dim zweiteSpalte As Integer = lageBl(5)
 
         'Jetzt Suche, welche Felder der Zeile oder Spalte auszuschließen sind
