@@ -2453,93 +2453,92 @@ ml_end:
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, _
             ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
             Handles PrintDocument1.PrintPage
-        Dim ziffer As String
-        Dim vorgWerte(80) As Integer  'Funktion: FestzahlenSehenDruck
+        Dim zeile As String
+        Dim vorgWerte(80) As Integer  'Funktion: FestzahlenDrucken
         ' In file mode each page prints two puzzles, and druckLfd points at the next one. The page
         ' number is druckLfd / 2 + 1. Example: the page that starts with druckLfd 4 is page 3.
         Dim graphics As Graphics = e.Graphics
         Dim font As New Font(FontFamily.GenericSansSerif, 16, FontStyle.Bold)
         Dim fontUnt As New Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold)
         Dim brush As New SolidBrush(Color.Black)
-        ' breit is the running vertical position and eckHoch the left edge. On page 1 the first
+        ' oben is the running vertical position and links the left edge. On page 1 the first
         ' grid starts at y = 170, on later pages at 125. Each grid is 360 high, and the second one
         ' starts 450 lower.
-        Dim breit As Integer = 50
-        Dim eckHoch As Integer = 100
+        Dim oben As Integer = 50
+        Dim links As Integer = 100
 
-        If druckAnz = 1 Then ziffer = "Sudoku-Aufgabe"
+        If druckAnz = 1 Then zeile = "Sudoku-Aufgabe"
         'unnötige Abprüfung, wird nur für Aufgabenstellung mit Datei angesteuert
-        If druckAnz > 1 Then ziffer = "Sudoku-Aufgaben"
-        graphics.DrawString(ziffer, font, brush, eckHoch, breit)
-        breit = breit + 5
+        If druckAnz > 1 Then zeile = "Sudoku-Aufgaben"
+        graphics.DrawString(zeile, font, brush, links, oben)
+        oben = oben + 5
 
         If druckLfd = 0 Then        'Wenn ein Dokument gedruckt wird
-            ziffer = Now.ToShortDateString & "     " & Now.ToShortTimeString
+            zeile = Now.ToShortDateString & "     " & Now.ToShortTimeString
         Else                        'bei mehrseitigem Druck: Ausgabe Seitennummer
-            ziffer = Now.ToShortDateString & "  " & Now.ToShortTimeString
-            ziffer = ziffer & "   Seite " & (druckLfd / 2 + 1).ToString
+            zeile = Now.ToShortDateString & "  " & Now.ToShortTimeString
+            zeile = zeile & "   Seite " & (druckLfd / 2 + 1).ToString
         End If
-        graphics.DrawString(ziffer, fontUnt, brush, eckHoch + 300, breit)
+        graphics.DrawString(zeile, fontUnt, brush, links + 300, oben)
 
         'Eine Druckinformation soll nur bei der ersten Aufgabendruck erfolgen
         If druckLfd = 0 Then
-            breit = breit + 25
+            oben = oben + 25
             'Ausgabe ausgedruckt durch Sudoku-Programm ...
-            ziffer = "ausgedruckt durch das Sudoku-Programm von A.Mustermann"
-            graphics.DrawString(ziffer, fontUnt, brush, eckHoch, breit)
-            breit = breit + 20
+            zeile = "ausgedruckt durch das Sudoku-Programm von A.Mustermann"
+            graphics.DrawString(zeile, fontUnt, brush, links, oben)
+            oben = oben + 20
             If drAusw = DruckAusw.anzeige Then
-                ziffer = "Druck einer in der Anzeige befindlichen Aufgabe"
+                zeile = "Druck einer in der Anzeige befindlichen Aufgabe"
             End If
             If drAusw = DruckAusw.datei Then
                 'Kopfdaten werden nur bei erster Datei ausgegeben
                 'Die Ausgabe des/der Namen erfolgt immer
                 If aufgaben.Length = 1 Then
-                    ziffer = "Druck der (einzigen) Aufgabe der Datei '"
+                    zeile = "Druck der (einzigen) Aufgabe der Datei '"
                 Else
-                    ziffer = "Druck der " & aufgaben.Length & " Aufgaben der Datei '"
+                    zeile = "Druck der " & aufgaben.Length & " Aufgaben der Datei '"
                 End If
-                ziffer = ziffer & aktDatei & "'"
+                zeile = zeile & aktDatei & "'"
             End If
-            graphics.DrawString(ziffer, fontUnt, brush, eckHoch, breit)
+            graphics.DrawString(zeile, fontUnt, brush, links, oben)
         End If
-        breit = breit + 20
+        oben = oben + 20
         'Ausgabe Schwierigkeitsgrad dieser Rätselaufgabe
         If drAusw = DruckAusw.datei Then
-            ziffer = "Schwierigkeitsgrad: " & SchwierigkText(schwierk(druckLfd))
+            zeile = "Schwierigkeitsgrad: " & SchwierigkText(schwierk(druckLfd))
         Else
-            ziffer = "Schwierigkeitsgrad: " & SchwierigkText(druckSchwierigk)
+            zeile = "Schwierigkeitsgrad: " & SchwierigkText(druckSchwierigk)
         End If
-        graphics.DrawString(ziffer, fontUnt, brush, eckHoch, breit)
+        graphics.DrawString(zeile, fontUnt, brush, links, oben)
 
         'Eigentl. Druck des Rahmens
-        breit = breit + 50
-        eckHoch = 150
-        ' RahmenDrucken takes the vertical position first, so breit goes in as randO.
-        Call RahmenDrucken(graphics, breit, eckHoch)
+        oben = oben + 50
+        links = 150
+        Call RahmenDrucken(graphics, oben, links)
 
         'Eigentl. Druck der festgelegten Zahlen
         If drAusw = DruckAusw.anzeige Then
-            Call FestzahlenDrucken(graphics, loes, breit, eckHoch)
+            Call FestzahlenDrucken(graphics, loes, oben, links)
         End If
         If drAusw = DruckAusw.datei Then
-            ziffer = aufgaben(druckLfd)
-            vorgWerte = AufgabeStringZuArray(ziffer)
-            Call FestzahlenDrucken(graphics, vorgWerte, breit, eckHoch)
-            breit = breit + 400
+            zeile = aufgaben(druckLfd)
+            vorgWerte = AufgabeStringZuArray(zeile)
+            Call FestzahlenDrucken(graphics, vorgWerte, oben, links)
+            oben = oben + 400
             'Der druckLfd-Wert zeigt auf die nächste zu druck. Aufgabe
             'Die Datei kann mehrere Dutzend Sudoku-Aufgabenstellungen enthalten.
             'So wird die zweiter Schemadruck als in in der nächsten Vorgabe
             'der Datei-Nr. druckLfd=1 enthaltenen Zahlen hergestellt
             druckLfd = druckLfd + 1
             If druckLfd < druckAnz Then
-                ziffer = "Schwierigkeitsgrad: " & SchwierigkText(schwierk(druckLfd))
-                graphics.DrawString(ziffer, fontUnt, brush, eckHoch, breit)
-                breit = breit + 50
-                Call RahmenDrucken(graphics, breit, eckHoch)
-                ziffer = aufgaben(druckLfd)
-                vorgWerte = AufgabeStringZuArray(ziffer)
-                Call FestzahlenDrucken(graphics, vorgWerte, breit, eckHoch)
+                zeile = "Schwierigkeitsgrad: " & SchwierigkText(schwierk(druckLfd))
+                graphics.DrawString(zeile, fontUnt, brush, links, oben)
+                oben = oben + 50
+                Call RahmenDrucken(graphics, oben, links)
+                zeile = aufgaben(druckLfd)
+                vorgWerte = AufgabeStringZuArray(zeile)
+                Call FestzahlenDrucken(graphics, vorgWerte, oben, links)
                 druckLfd = druckLfd + 1
                 'Achtung: nun zeigt dies auf die 3. Vorgabe bzw. auf die dritte
                 'Aufgabe-Nr., wobei die Werte der Nr 0 und 1 auf Seite 1, die
@@ -2554,14 +2553,14 @@ ml_end:
     End Sub
 
     Public Function SchwierigkText(ByVal schwierigk As Schwierigkeit) As String
-        Dim ziffer As String
-        If schwierigk = Schwierigkeit.trivial Then ziffer = "trivial"
-        If schwierigk = Schwierigkeit.leicht Then ziffer = "leicht"
-        If schwierigk = Schwierigkeit.schwer Then ziffer = "schwer"
-        If schwierigk = Schwierigkeit.mehrd Then ziffer = "mehrdeutig"
-        If schwierigk = Schwierigkeit.fehler Then ziffer = "fehlerhaft"
-        If schwierigk = Schwierigkeit.ablauf Then ziffer = "aus Zeitgründen nicht ermittelt"
-        Return ziffer
+        Dim bezeichnung As String
+        If schwierigk = Schwierigkeit.trivial Then bezeichnung = "trivial"
+        If schwierigk = Schwierigkeit.leicht Then bezeichnung = "leicht"
+        If schwierigk = Schwierigkeit.schwer Then bezeichnung = "schwer"
+        If schwierigk = Schwierigkeit.mehrd Then bezeichnung = "mehrdeutig"
+        If schwierigk = Schwierigkeit.fehler Then bezeichnung = "fehlerhaft"
+        If schwierigk = Schwierigkeit.ablauf Then bezeichnung = "aus Zeitgründen nicht ermittelt"
+        Return bezeichnung
     End Function
 
     ''' <summary>
