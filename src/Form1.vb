@@ -2385,12 +2385,12 @@ ml_end:
         frm4.Label1.Text = frm4.Label1.Text.Replace("$$", vbCrLf)
 
         ' Printing the display needs at least one given.
-        Dim brückFrei As Boolean = False
+        Dim anzeigeFrei As Boolean = False
         Dim idx As Integer
         For idx = 0 To 80
-            If fix(idx) = True Then brückFrei = True
+            If fix(idx) = True Then anzeigeFrei = True
         Next
-        If brückFrei = False Then
+        If anzeigeFrei = False Then
             frm4.LabelKeineAnzeige.Visible = True
             frm4.radAnzeige.Enabled = False
         End If
@@ -2423,7 +2423,7 @@ ml_end:
         ' In file mode the count in the dialog decides how many puzzles are printed. A count that
         ' is not a whole number prints all loaded puzzles, and no more than those are printed.
         If frm4.radDatei.Checked Then radDateiText = frm4.tbAnzAufg.Text
-        'gemäß tsrcFrm3.radAnzeige.Checked bzw.Checked;ist druckAnz=1/Anzahl Aufgaben
+        'gemäß frm4.radAnzeige.Checked bzw. radDatei.Checked ist druckAnz=1/Anzahl Aufgaben
         'In allem weiteren spielt der Wert von druckAnz keine Rolle, sondern es
         'kommt nur darauf an, ob druckAnz>1 ist, dann erfolgt ein Seitenwechsel
         If Not System.Int32.TryParse(radDateiText, druckAnz) Then druckAnz = aufgaben.Length
@@ -2437,7 +2437,7 @@ ml_end:
         'Vorbereitung zum Drucken
         PrintPreviewDialog1.Text = "Druckvorschau der Sudoku-Aufgabe"
         PrintPreviewDialog1.AutoScroll = True
-        ' Display the PrintPreviewDiaolg
+        ' Display the PrintPreviewDialog
         result = PrintPreviewDialog1.ShowDialog()
     End Sub
 
