@@ -308,8 +308,7 @@ Public Class Form1
                 End If
                 If chk00Einschr.Checked = False Then
                     For z = 1 To 9
-                        ' CBool of 1 to 9 is True.
-                        zahl(z) = CBool(z)
+                        zahl(z) = True
                     Next z
                 End If
                 Dim l1 As Integer = (lfd Mod 9) * waag + randX
@@ -397,7 +396,7 @@ Public Class Form1
         If ypos > senk - 2 Then Exit Sub
 
         'Berechnung des Indexes des Feldes
-        index = CInt(Math.Floor(CDbl(e.X) / CDbl(waag)) + Math.Floor(CDbl(e.Y) / CDbl(senk)) * 9)
+        index = CInt(Math.Floor(e.X / waag) + Math.Floor(e.Y / senk) * 9)
 
         'Programmende, wenn entweder Feld ohne Ges. fixiert und gel. Zahl vorh.
         'oder Lösung kommt
