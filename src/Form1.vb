@@ -2001,9 +2001,9 @@ ml_end:
     ''' </summary>
     Public Function FeldVonBlockNr(ByVal block As Integer) As Integer
         'Funktionswert ist das erste Feld eines Blocks
-        Dim hundertBl As Integer = Int(block / 3)
-        Dim zehnerBl As Integer = block Mod 3
-        Return hundertBl * 27 + zehnerBl * 3
+        Dim blZeile As Integer = Int(block / 3)
+        Dim blSpalte As Integer = block Mod 3
+        Return blZeile * 27 + blSpalte * 3
     End Function
 
     ''' <summary>
@@ -2082,7 +2082,7 @@ ml_end:
         Dim idx1, idx2, idx3, lfd As Integer
         Dim tripelElem(2) As Integer
         Dim varIdx, varZahl, ausschlusspr, feldVarZahl As Integer
-        Dim mgl1, mgl2, mgl3, number1, ausschlussDa As Boolean
+        Dim mgl1, mgl2, mgl3, treffer, ausschlussDa As Boolean
         Dim anzahl As Integer
         Dim alleInd(8) As Integer
         If art = "b" Then alleInd = blFeldNrErmitt(index)
@@ -2110,12 +2110,12 @@ ml_end:
                         If art = "s" Then varIdx = index + 9 * lfd
                         If art = "b" Then varIdx = alleInd(lfd)
                         feldVarZahl = verfueg(varIdx)
-                        number1 = False
-                        If bitGesetzt(feldVarZahl, idx1) Then number1 = True : mgl1 = True
-                        If bitGesetzt(feldVarZahl, idx2) Then number1 = True : mgl2 = True
-                        If bitGesetzt(feldVarZahl, idx3) Then number1 = True : mgl3 = True
+                        treffer = False
+                        If bitGesetzt(feldVarZahl, idx1) Then treffer = True : mgl1 = True
+                        If bitGesetzt(feldVarZahl, idx2) Then treffer = True : mgl2 = True
+                        If bitGesetzt(feldVarZahl, idx3) Then treffer = True : mgl3 = True
 
-                        If number1 Then
+                        If treffer Then
                             ausschlusspr = feldVarZahl And varZahl
                             If ausschlusspr <> 0 Then ausschlussDa = True
                             If anzahl <= 2 Then tripelElem(anzahl) = varIdx
@@ -2123,12 +2123,12 @@ ml_end:
                             anzahl = anzahl + 1
                         End If
                     Next
-                    number1 = True
-                    If mgl1 = False Then number1 = False
-                    If mgl2 = False Then number1 = False
-                    If mgl3 = False Then number1 = False
-                    If ausschlussDa = False Then number1 = False 'false, wenn kein Ausschluß
-                    If anzahl > 0 And anzahl <= 3 And number1 Then
+                    treffer = True
+                    If mgl1 = False Then treffer = False
+                    If mgl2 = False Then treffer = False
+                    If mgl3 = False Then treffer = False
+                    If ausschlussDa = False Then treffer = False 'false, wenn kein Ausschluß
+                    If anzahl > 0 And anzahl <= 3 And treffer Then
                         resultat = True
                         For lfd = 1 To anzahl
                             varIdx = tripelElem(lfd - 1)
