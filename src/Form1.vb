@@ -2864,9 +2864,9 @@ ml_end:
         End If
 
         Dim gelVers As Integer = 0
-        Dim edfnd As Integer = 0
-        Dim dLoesungsumfang As Integer = 3
-        Dim varaltern As Integer
+        Dim erzeugtAnz As Integer = 0
+        Dim ablaufzeit As Integer = 3
+        Dim freieFelder As Integer
         For varIdx = 0 To 80
             loes(varIdx) = 0
             fix(varIdx) = False
@@ -2875,14 +2875,13 @@ ml_end:
         Do While True
             If erzeugLaeuft = False Then Exit Do
             gelVers = gelVers + 1
-            StatusBar1.Text = "Anzahl Versuche: " & gelVers & " / erzeugte Aufgaben: " & edfnd & " "
+            StatusBar1.Text = "Anzahl Versuche: " & gelVers & " / erzeugte Aufgaben: " & erzeugtAnz & " "
 
             For varIdx = 0 To 80
                 verfueg(varIdx) = 0
             Next
-            ' varaltern counts the free cells. Only cells 0 to 40 are drawn; the partner cell
-            ' follows by symmetry.
-            varaltern = 81
+            ' Only cells 0 to 40 are drawn; the partner cell follows by symmetry.
+            freieFelder = 81
             idx = 0
 
             Do While True       'Innere Schleife mit max. 40 Durchgängen
@@ -2893,7 +2892,7 @@ ml_end:
                 'bis die Lösung innerhalb einer kurzen Zeit möglich ist
                 If erzeugLaeuft = False Then Exit Do
                 'Bestimmung der freizustellenden randIdx-Felder, sie liegen symmetrisch
-                idxa = Int(varaltern + 1) / 2
+                idxa = Int(freieFelder + 1) / 2
                 randIdx1 = rndgen.Next(idxa)
                 idxa = 0
                 ' Turns the draw into the matching free cell by skipping filled ones. Example:
@@ -2931,10 +2930,8 @@ ml_end:
                 If idx <= 5 Then
                     erg = Ergebnis.mehrd
                 Else
-                    ' dLoesungsumfang is passed on as ablaufzeit, which Probieren reads as
-                    ' seconds.
-                    If bearb Then erg = LoesVersuch(verfueg, dLoesungsumfang)
-                    'dLoesungsumfang ist die max.Anzahl von Lösungsübergängen bei der Ermittlung
+                    ' Probieren reads ablaufzeit as seconds.
+                    If bearb Then erg = LoesVersuch(verfueg, ablaufzeit)
                     If Not bearb Then erg = Ergebnis.fehler
                 End If
                 ' A time-out is handled like no solution, so the last pair's values are varied.
@@ -2955,7 +2952,7 @@ ml_end:
                     bearb = Variieren(verfueg, randIdx1, randIdx2, erfolglosx, erfolglosy, rndgen)
                     If bearb = False Then Exit Do
                     If erzeugLaeuft = False Then Exit Do
-                    erg = LoesVersuch(verfueg, dLoesungsumfang)
+                    erg = LoesVersuch(verfueg, ablaufzeit)
                     If erg = Ergebnis.ablauf Then erg = Ergebnis.fehler 'Werte weiterprobieren
                     Select Case erg
                         Case Ergebnis.fertig
@@ -2982,8 +2979,8 @@ ml_end:
                 End Select
                 'erzeugen des nächsten Versuches. Wenn (warum auch immer) kein Erfolg bei einer Lösung,
                 'soll dann ein Feld mehr 'freigegeben' werden
-                varaltern = varaltern - 1
-                If randIdx1 <> randIdx2 Then varaltern = varaltern - 1
+                freieFelder = freieFelder - 1
+                If randIdx1 <> randIdx2 Then freieFelder = freieFelder - 1
                 idx = idx + 1
                 If idx > 40 Then Exit Do 'Wird erfahrungsgemäß nicht akzept. (sehr unwahrsch.)
             Loop
@@ -2991,7 +2988,7 @@ ml_end:
             If erg = Ergebnis.fertig Then
                 If erzeugMod <> ErzeugModus.anzeig Then
                     bearb = LoesungSpeichern(verfueg, gelVers)
-                    If bearb = True Then edfnd = edfnd + 1
+                    If bearb = True Then erzeugtAnz = erzeugtAnz + 1
                 End If
                 ' In anzeig mode a puzzle of the wrong difficulty is dropped and generation goes
                 ' on.
@@ -3136,39 +3133,39 @@ ml_end:
     Public Function SchwierigkeitsgradPruefen(ByVal gewaehlt() As Integer, ByVal schwierigk As Integer) As Boolean
         'Falls entspr. einer Vorgabeoption die ermittelte Aufgabe schwieriger als gesucht ist,
         'sofort 'Exit do', falls nicht, sofort weiter machen
-        Dim result1, erg2 As Ergebnis
+        Dim erg1, erg2 As Ergebnis
         Dim idx As Integer
-        Dim sgmpruf2 As Boolean
+        Dim passt As Boolean
         Dim verfueg(80) As Integer
         Dim merk(80) As Integer
 
         'Keine Einschränkung des Schwierigkeitsgrades
-        If schwierigk = 1 Then sgmpruf2 = True : GoTo ml_e
+        If schwierigk = 1 Then passt = True : GoTo ml_e
 
         'Es wird erst abgeprüft, ob in der Gestaltung mit gefundener Schwierigkeit
-        'unwillkommen ist, andernfalls sgmpruf2 = False
-        sgmpruf2 = False
+        'unwillkommen ist, andernfalls passt = False
+        passt = False
         For idx = 0 To 80
             merk(idx) = gewaehlt(idx)
             If gewaehlt(idx) = 0 Then verfueg(idx) = 511
             If gewaehlt(idx) <> 0 Then verfueg(idx) = 0
         Next
-        result1 = DetermLoes(verfueg, merk, False)
+        erg1 = DetermLoes(verfueg, merk, False)
         erg2 = DetermLoes(verfueg, merk, True)
         'trivial lösbar
         If schwierigk = 2 Then
-            If result1 = Ergebnis.fertig Then sgmpruf2 = True
+            If erg1 = Ergebnis.fertig Then passt = True
         End If
         'leicht, aber nicht trivial lösbar
         If schwierigk = 3 Then
-            If erg2 = Ergebnis.fertig And result1 <> Ergebnis.fertig Then sgmpruf2 = True
+            If erg2 = Ergebnis.fertig And erg1 <> Ergebnis.fertig Then passt = True
         End If
         'weder trivial noch leicht lösbar
         If schwierigk = 4 Then
-            If erg2 <> Ergebnis.fertig And result1 <> Ergebnis.fertig Then sgmpruf2 = True
+            If erg2 <> Ergebnis.fertig And erg1 <> Ergebnis.fertig Then passt = True
         End If
 ml_e:
-        Return sgmpruf2
+        Return passt
     End Function
 
     ''' <summary>
