@@ -2709,11 +2709,11 @@ ml_end:
     ''' and 10 is returned.
     ''' </summary>
     Public Function LfdBit(ByVal wert As Integer, ByVal bit As Integer) As Integer
-        Dim idx, zund As Integer
+        Dim idx, maske As Integer
         LfdBit = bit
         For idx = 1 To 9
-            zund = 2 ^ (idx - 1)
-            If (wert And zund) <> 0 Then LfdBit = LfdBit - 1
+            maske = 2 ^ (idx - 1)
+            If (wert And maske) <> 0 Then LfdBit = LfdBit - 1
             If LfdBit = 0 Then Exit For
         Next
         Return idx
@@ -2845,7 +2845,6 @@ ml_end:
         Dim lz As Integer
         Dim idxa As Integer
         Dim rndgen As Random
-        Dim sBox As New SoundClass
 
         ' Headers are written once per run.
         If erzeugMod = ErzeugModus.gemein Then Dateikopf(erzeugGemein, "gemischte Schwierigkeitsgrade")
