@@ -2882,6 +2882,7 @@ ml_end:
             ' Only cells 0 to 40 are drawn; the partner cell follows by symmetry.
             freieFelder = 81
             idx = 0
+            erg = Ergebnis.mehrd    'noch keine Aufgabe gefunden, auch bei einem Halt vor dem ersten Schritt
 
             Do While True       'Innere Schleife mit max. 40 Durchgängen
                 Application.DoEvents()

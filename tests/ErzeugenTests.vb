@@ -78,4 +78,18 @@ Public Class ErzeugenTests
         Next
         Assert.NotEqual(0, anzahl)
     End Sub
+
+    <Fact>
+    Public Sub Anhalten_vor_einer_Aufgabe_schreibt_keine_leere_Aufgabe()
+        Dim frm As Form1 = NeuesForm1()
+        Dim gemein As String = IO.Path.GetTempFileName()
+        FeldSetzen(frm, "erzeugGemein", gemein)
+        Einstellen(frm, Form1.ErzeugModus.gemein)
+        Dim uhr As New Timer With {.Interval = 1}
+        AddHandler uhr.Tick, Sub() FeldSetzen(frm, "erzeugLaeuft", False)
+        uhr.Start()
+        Aufruf(frm, GetType(Form1), "Erzeugen")
+        uhr.Stop()
+        Assert.DoesNotContain("Versuch", IO.File.ReadAllText(gemein))
+    End Sub
 End Class
